@@ -650,5 +650,111 @@ Partial Public Class Beschneiden
 
     End Sub
 
+    ''' <summary>
+    ''' Places the dialog, reads the last frame and the memo list from the registry and fits the
+    ''' preview to the picture; a stored frame that does not fit becomes the whole picture.
+    ''' </summary>
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        ladenok = False
+        Haupt.subkey = Haupt.rkey.OpenSubKey("Software\FastImageViewer", True)
+        Haupt.RectClip = Haupt.subkey.GetValue("RectClip", "")
+        Haupt.RectClipR = Haupt.subkey.GetValue("RectClipR", "")
+        Haupt.RectClipV1 = Haupt.subkey.GetValue("RectClipV1", "0;0;0;0")
+        Haupt.RectClipV2 = Haupt.subkey.GetValue("RectClipV2", "0;0;0;0")
+        Haupt.RectClipV3 = Haupt.subkey.GetValue("RectClipV3", "0;0;0;0")
+        Haupt.RectClipV4 = Haupt.subkey.GetValue("RectClipV4", "0;0;0;0")
+        Haupt.OptionV = Haupt.subkey.GetValue("OptionV", "1")
+        Haupt.subkey.Close()
+
+        If Haupt.RectClip <> "" Then
+            vra = Haupt.RectClip.Split(";")
+            Me.Left = vra(0)
+            Me.Top = vra(1)
+        End If
+        Dim memo()() As TextBox = {New TextBox() {x1, y1, w1, h1}, New TextBox() {x2, y2, w2, h2},
+                                    New TextBox() {x3, y3, w3, h3}, New TextBox() {x4, y4, w4, h4}}
+        Dim werte() As String = {Haupt.RectClipV1, Haupt.RectClipV2, Haupt.RectClipV3, Haupt.RectClipV4}
+        For i As Integer = 0 To 3
+            For j As Integer = 0 To 3
+                memo(i)(j).Text = Val(Haupt.Token(werte(i), j + 1, ";"))
+            Next
+        Next
+        O1.Checked = (Haupt.OptionV = "1")
+        O2.Checked = (Haupt.OptionV = "2")
+        O3.Checked = (Haupt.OptionV = "3")
+        O4.Checked = (Haupt.OptionV = "4")
+
+        BOriW = Haupt.BOri.Width
+        BOriH = Haupt.BOri.Height
+        PixWO.Text = BOriW
+        PixHO.Text = BOriH
+        ' PB1Schrumpfen keeps one side at the box size, so the larger side is the box size.
+        OriPbC = Math.Max(PB1.Width, PB1.Height)
+        PB1Schrumpfen()
+        PtoBW = BOriW / PB1.ClientSize.Width
+        PtoBH = BOriH / PB1.ClientSize.Height
+        BtoPW = 1 / PtoBW
+        BtoPH = 1 / PtoBH
+        PB1C = PB1.ClientRectangle
+        BPic1 = New Bitmap(Haupt.BOri, PB1.ClientSize)
+
+        vra = Haupt.RectClipR.Split(";")
+        R = New Rectangle(0, 0, BOriW, BOriH)
+        If vra.Length = 4 Then
+            Q = New Rectangle(Val(vra(0)), Val(vra(1)), Val(vra(2)), Val(vra(3)))
+            If Q.Width > 0 And Q.Height > 0 And New Rectangle(0, 0, BOriW, BOriH).Contains(Q) Then R = Q
+        End If
+
+        SpracheAnpassen()
+        PixelUndZentimeter()
+        Schnittbild()
+        ladenok = True
+    End Sub
+
+    ''' <summary>
+    ''' Draws the picture, the frame R in PB1 pixels and its eight handles; the cut preview PB2
+    ''' follows the frame.
+    ''' </summary>
+    Private Sub PB1_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        If BPic1 Is Nothing Then Exit Sub
+        Dim g As Graphics = e.Graphics
+        g.DrawImage(BPic1, 0, 0)
+        Dim F As New Rectangle(CInt(R.X * BtoPW), CInt(R.Y * BtoPH), CInt(R.Width * BtoPW), CInt(R.Height * BtoPH))
+        Using Schatten As New SolidBrush(Color.FromArgb(120, Color.Black))
+            Dim Aussen As New Region(PB1C)
+            Aussen.Exclude(F)
+            g.FillRegion(Schatten, Aussen)
+        End Using
+        g.DrawRectangle(Pens.Red, F)
+        Dim xm As Integer = F.Left + F.Width \ 2
+        Dim ym As Integer = F.Top + F.Height \ 2
+        RML = New Rectangle(F.Left - HD, ym - HD, FD, FD)
+        RMR = New Rectangle(F.Right - HD, ym - HD, FD, FD)
+        RMO = New Rectangle(xm - HD, F.Top - HD, FD, FD)
+        RMU = New Rectangle(xm - HD, F.Bottom - HD, FD, FD)
+        ROL = New Rectangle(F.Left - HD, F.Top - HD, FD, FD)
+        ROR = New Rectangle(F.Right - HD, F.Top - HD, FD, FD)
+        RUL = New Rectangle(F.Left - HD, F.Bottom - HD, FD, FD)
+        RUR = New Rectangle(F.Right - HD, F.Bottom - HD, FD, FD)
+        g.FillRectangles(Brushes.Yellow, New Rectangle() {RML, RMR, RMO, RMU, ROL, ROR, RUL, RUR})
+        g.DrawRectangles(Pens.Black, New Rectangle() {RML, RMR, RMO, RMU, ROL, ROR, RUL, RUR})
+        If Not mausdown Then Schnittbild()
+    End Sub
+
+    ''' <summary>Takes the checked memo preset into the frame, kept inside the picture.</summary>
+    Private Sub B_Übernehmen_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim t() As TextBox = {x1, y1, w1, h1}
+        If O2.Checked Then t = {x2, y2, w2, h2}
+        If O3.Checked Then t = {x3, y3, w3, h3}
+        If O4.Checked Then t = {x4, y4, w4, h4}
+        Dim w As Integer = Math.Min(Math.Max(1, CInt(Val(t(2).Text))), BOriW)
+        Dim h As Integer = Math.Min(Math.Max(1, CInt(Val(t(3).Text))), BOriH)
+        Dim x As Integer = Math.Min(Math.Max(0, CInt(Val(t(0).Text))), BOriW - w)
+        Dim y As Integer = Math.Min(Math.Max(0, CInt(Val(t(1).Text))), BOriH - h)
+        R = New Rectangle(x, y, w, h)
+        Haupt.RectClipR = R.Left & ";" & R.Top & ";" & R.Width & ";" & R.Height
+        PixelUndZentimeter()
+        PB1.Invalidate()
+    End Sub
 
 End Class

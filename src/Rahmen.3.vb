@@ -15,7 +15,7 @@ Partial Public Class Rahmen
     ''' Loads registry settings, the type list and the initial layout. Any exception stops the rest
     ''' of loading and only shows a message.
     ''' </summary>
-    Private Sub MyBase_Load()
+    Private Sub MyBase_Load() Handles Me.Load
         Cursor = Cursors.WaitCursor
         Try
             Init()

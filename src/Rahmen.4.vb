@@ -521,8 +521,7 @@ Partial Public Class Rahmen
             Dim exapp As Microsoft.Office.Interop.Excel.Application
             ' Creating the COM object here only tests whether Excel can be started. On failure the
             ' user is told to disable the type under F2, and False stops the display.
-            Dim oType As System.Type = System.Type.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))
-            exapp = DirectCast(Activator.CreateInstance(oType), Microsoft.Office.Interop.Excel.Application)
+            exapp = DirectCast(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
         Catch
             If deutsch Then
                 Kom = DateiFName & " kann nicht angezeigt werden! MS-Excel ist nicht verfügbar!"
@@ -546,9 +545,8 @@ Partial Public Class Rahmen
             Exit Function
         End Try
 
-        Dim oType00 As System.Type = System.Type.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))
         ' This instance does the export and is quit in the Finally below.
-        EXC = DirectCast(Activator.CreateInstance(oType00), Microsoft.Office.Interop.Excel.Application)
+        EXC = DirectCast(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
         ExcelWordBook = Nothing
 
         '-------------------------------------------

@@ -216,7 +216,8 @@ Partial Public Class Rahmen
 
         BOri = New Bitmap(B, New Size(ClientSize.Width, ClientSize.Height))
 
-        Refresh()
+        PBX.Visible = True
+        BOriToPBX()
 
         ' The log line carries the file name, unlike the shorter text drawn under it.
         If var = "D" Then
