@@ -747,10 +747,10 @@ Partial Public Class Beschneiden
         If O2.Checked Then t = {x2, y2, w2, h2}
         If O3.Checked Then t = {x3, y3, w3, h3}
         If O4.Checked Then t = {x4, y4, w4, h4}
-        Dim w As Integer = Math.Min(Math.Max(1, CInt(Val(t(2).Text))), BOriW)
-        Dim h As Integer = Math.Min(Math.Max(1, CInt(Val(t(3).Text))), BOriH)
-        Dim x As Integer = Math.Min(Math.Max(0, CInt(Val(t(0).Text))), BOriW - w)
-        Dim y As Integer = Math.Min(Math.Max(0, CInt(Val(t(1).Text))), BOriH - h)
+        Dim x As Integer = Math.Min(Math.Max(0, CInt(Val(t(0).Text))), BOriW - 1)
+        Dim y As Integer = Math.Min(Math.Max(0, CInt(Val(t(1).Text))), BOriH - 1)
+        Dim w As Integer = Math.Min(Math.Max(1, CInt(Val(t(2).Text))), BOriW - x)
+        Dim h As Integer = Math.Min(Math.Max(1, CInt(Val(t(3).Text))), BOriH - y)
         R = New Rectangle(x, y, w, h)
         Haupt.RectClipR = R.Left & ";" & R.Top & ";" & R.Width & ";" & R.Height
         PixelUndZentimeter()

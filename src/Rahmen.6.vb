@@ -473,7 +473,7 @@ Partial Public Class Rahmen
         ' resolution so the printed size stays the same.
         Dim bmpOut As New Bitmap(Image.Width, Image.Height, PixelFormat.Format32bppArgb)
 
-        bmpOut.SetResolution(Image.HorizontalResolution, Image.VerticalResolution)
+        If Image.HorizontalResolution > 0 Then bmpOut.SetResolution(Image.HorizontalResolution, Image.VerticalResolution)
 
         Dim g As Graphics = Graphics.FromImage(bmpOut)
 
@@ -504,7 +504,7 @@ Partial Public Class Rahmen
 
         Dim bmpOut As New Bitmap(Image.Width, Image.Height, PixelFormat.Format32bppArgb)
 
-        bmpOut.SetResolution(Image.HorizontalResolution, Image.VerticalResolution)
+        If Image.HorizontalResolution > 0 Then bmpOut.SetResolution(Image.HorizontalResolution, Image.VerticalResolution)
 
         Dim g As Graphics = Graphics.FromImage(bmpOut)
 

@@ -324,7 +324,7 @@ Partial Public Class Rahmen
             End Select
         End If
         Dim N As New Bitmap(B)
-        If B.HorizontalResolution > 0 And B.VerticalResolution > 0 Then N.SetResolution(B.HorizontalResolution, B.VerticalResolution)
+        If B.HorizontalResolution > 0 And B.VerticalResolution > 0 Then N.SetResolution(B.HorizontalResolution, B.VerticalResolution) Else N.SetResolution(96, 96)
         Return N
     End Function
 

@@ -1,0 +1,142 @@
+Imports System.Reflection
+
+''' <summary>Picture edits: rotate, grey, invert with undo and redo, size, crop, improve, brush, colour.</summary>
+Public Class BildTests
+
+    Private Shared Function Neu400x300() As Rahmen
+        Öffnen(Bild(Path.Combine(Ordner(), "a.jpg"), 400, 300))
+        Return F.Rahmen
+    End Function
+
+    <Fact>
+    Public Sub Drehen_Grau_Invertieren_MitUndoRedo()
+        UI(Sub()
+               Dim r As Rahmen = Neu400x300()
+               Klick(r.Rotation)
+               Assert.Equal(300, BOri.Width)
+               Assert.True(geändert, "geändert")
+               Klick(r.Ori)
+               Assert.Equal(400, BOri.Width)
+               Assert.True(r.Neu.Enabled, "Neu")
+               Klick(r.Neu)
+               Assert.Equal(300, BOri.Width)
+               Klick(r.Grauwerte)
+               Dim p As Color = BOri.GetPixel(5, 5)
+               Assert.True(p.R = p.G And p.G = p.B, p.ToString)
+               Klick(r.Invertieren)
+               Assert.Equal(255 - p.R, CInt(BOri.GetPixel(5, 5).R))
+               Klick(r.Ori)
+               Assert.Equal(p.R, BOri.GetPixel(5, 5).R)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Auflösung_BreiteZiehtHöheMit_UndUndo()
+        UI(Sub()
+               Dim r As Rahmen = Neu400x300()
+               Beim(Of Auflös)(Sub(a)
+                                   a.Breite.Value = 200
+                                   a.DPI.Value = 150
+                                   Klick(a.Anwenden)
+                               End Sub)
+               Klick(r.Resolution)
+               Assert.Equal(New Size(200, 150), BOri.Size)
+               Assert.Equal(150, CInt(BOri.HorizontalResolution))
+               Klick(r.Ori)
+               Assert.Equal(New Size(400, 300), BOri.Size)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Zuschneiden_MitMerklisteUndGespeichertemRahmen()
+        UI(Sub()
+               Dim r As Rahmen = Neu400x300()
+               Beim(Of Beschneiden)(Sub(b)
+                                        b.O2.Checked = True
+                                        b.x2.Text = "10" : b.y2.Text = "20" : b.w2.Text = "100" : b.h2.Text = "500"
+                                        Klick(b.B_Übernehmen)
+                                        Assert.Equal(280D, b.PixH.Value)
+                                        b.PB1.Refresh()
+                                        Klick(b.B_Anwenden)
+                                    End Sub)
+               Klick(r.Zuschneiden)
+               Assert.Equal(New Size(100, 280), BOri.Size)
+               Assert.Equal("10;20;100;280", RectClipR)
+               Neu400x300()
+               Dim merk As String = ""
+               Beim(Of Beschneiden)(Sub(b)
+                                        merk = b.x2.Text & ";" & b.O2.Checked & ";" & b.PixW.Value
+                                        b.Close()
+                                    End Sub)
+               Klick(r.Zuschneiden)
+               Assert.Equal("10;True;100", merk)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Zuschneiden_EckeZiehtRahmenImSeitenverhältnis()
+        UI(Sub()
+               Dim b As New Beschneiden
+               GetType(Beschneiden).GetField("R", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(b, New Rectangle(100, 100, 200, 100))
+               PVar = "OL"
+               Assert.Equal(New Rectangle(160, 130, 140, 70), Rufe(b, "PropRect", 150, 150))
+               PVar = "UR"
+               Assert.Equal(New Rectangle(100, 100, 220, 110), Rufe(b, "PropRect", 320, 210))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Verbessern_HelligkeitWirdAngewandt()
+        UI(Sub()
+               Dim r As Rahmen = Neu400x300()
+               Dim vorher As Integer = BOri.GetPixel(5, 5).G
+               Beim(Of Anpassen)(Sub(a)
+                                     a.HS1.Value = 25
+                                     Klick(a.B_Anwenden)
+                                 End Sub)
+               Klick(r.Verbessern)
+               Assert.True(BOri.GetPixel(5, 5).G > vorher)
+               Assert.True(r.Ori.Enabled)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pinsel_MaltFarbeInsBildBisRechtsklick()
+        UI(Sub()
+               Dim r As Rahmen = Neu400x300()
+               Farbe = Color.Lime
+               Beim(Of OptionenPinsel)(Sub(o) Klick(o.Beginnen))
+               Klick(r.Pinsel)
+               Assert.True(Malen)
+               Dim mitte As New Point(r.ClientSize.Width \ 2, r.ClientSize.Height \ 2)
+               Cursor.Position = r.PointToScreen(mitte)
+               Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Left, 1, mitte.X, mitte.Y, 0))
+               r.PBX.Refresh()
+               Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Right, 1, mitte.X, mitte.Y, 0))
+               Assert.False(Malen)
+               Assert.Equal(Color.Lime.ToArgb, BOri.GetPixel(200, 150).ToArgb)
+               Cursor.Show()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Farbauswahl_HintergrundNebenDemBild()
+        UI(Sub()
+               Öffnen(Bild(Path.Combine(Ordner(), "hoch.jpg"), 300, 400))
+               Dim r As Rahmen = F.Rahmen
+               Beim(Of Farbauswahl)(Sub(fa)
+                                        fa.Farbe_Setzen(Color.Teal)
+                                        Klick(fa.OK)
+                                    End Sub)
+               Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+               Assert.Equal(Color.Teal.ToArgb, r.PBX.BackColor.ToArgb)
+               Beim(Of Farbauswahl)(Sub(fa)
+                                        fa.Farbe_Setzen(Color.Red)
+                                        Klick(fa.Abbruch)
+                                    End Sub)
+               Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+               Assert.Equal(r.BackColor.ToArgb, CommonColor.ToArgb)
+           End Sub)
+    End Sub
+
+End Class
