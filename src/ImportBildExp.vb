@@ -41,8 +41,14 @@ Public Class ImportBildExp
         Else
             Text = "Explorer" : Optionen.Text = "Options"
         End If
+        Einstellen()
+    End Sub
+
+    ''' <summary>Takes the settings and opens the folder in use.</summary>
+    Private Sub Einstellen()
         VB.deutsch = deutsch
         VB.SubNodeSize = SubNodeSize
+        VB.TV.Nodes.Clear()
         ' A leading "*" marks the stored folder as user-specific.
         If TreePath_Ein Is Nothing Then TreePath_Ein = ""
         If TreePath_Ein.StartsWith("*") Then
@@ -154,6 +160,8 @@ Public Class ImportBildExp
 
     Private Sub Optionen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Optionen.Click
         OptionenExp.ShowDialog()
+        ' Where closing the explorer under the open dialog is refused, it takes the new settings here.
+        If Not IsDisposed Then Einstellen()
     End Sub
 
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

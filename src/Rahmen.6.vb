@@ -276,7 +276,7 @@ Partial Public Class Rahmen
             ' Playback is stopped first so the player is not on the file while it goes to the
             ' recycle bin.
             WMP.Ctlcontrols.stop()
-            My.Computer.FileSystem.DeleteFile(DateiName, UIOption.OnlyErrorDialogs, RecycleOption.SendToRecycleBin)
+            FileIO.FileSystem.DeleteFile(DateiName, UIOption.OnlyErrorDialogs, RecycleOption.SendToRecycleBin)
             If deutsch = True Then
                 Kom = DateiFName & " wurde gelöscht"
             Else

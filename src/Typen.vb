@@ -44,8 +44,8 @@ Public Class Typen
             j = Grid.Rows.Add
             Grid.Rows(j).Cells(0).Value = TYP(i)
             Grid.Rows(j).Cells(1).Value = PTP(i)
-            Grid.Rows(j).Cells(2).Value = AKT(i)
-            Grid.Rows(j).Cells(3).Value = VER(i)
+            Grid.Rows(j).Cells(2).Value = (AKT(i) = 1)
+            Grid.Rows(j).Cells(3).Value = (VER(i) = 1)
 
         Next
         Grid.ClearSelection()
@@ -306,6 +306,11 @@ Public Class Typen
 
     End Sub
 
+
+    ''' <summary>The first cell is in edit mode from the start; its editor gets the cell's value.</summary>
+    Private Sub Me_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Grid.RefreshEdit()
+    End Sub
 
     Private Sub Typen_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Grid.Height = Me.ClientSize.Height - ButtonPanel.Height

@@ -31,7 +31,10 @@ Friend Module Programm
             t.Start()
             bereit.WaitOne()
         End If
-        Kontrolle.Invoke(schritt)
+        ' A dialog that never closes must not stop the whole run.
+        Dim ar As IAsyncResult = Kontrolle.BeginInvoke(schritt)
+        If Not ar.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("UI step")
+        Kontrolle.EndInvoke(ar)
     End Sub
 
     Public ReadOnly Property F As Global.FastImageViewer.My.MyProject.MyForms
