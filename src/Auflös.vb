@@ -44,7 +44,7 @@ Public Class Auflös
         Koppeln = False
         Breite.Value = BOri.Width
         Höhe.Value = BOri.Height
-        DPI.Value = Math.Max(1, CInt(BOri.HorizontalResolution))
+        DPI.Value = If(BOri.HorizontalResolution >= 1, CInt(BOri.HorizontalResolution), 96)
         Koppeln = True
         If deutsch Then
             Text = "Auflösung, Größe"

@@ -14,6 +14,7 @@ Public Class ProgInfo
         Info.SetBounds(10, 10, 280, 80)
         Info.Font = New Font("Microsoft Sans Serif", 10)
         OK.SetBounds(110, 100, 80, 28)
+        OK.Text = "OK"
         OK.DialogResult = DialogResult.OK
         AcceptButton = OK
         Controls.Add(Info)

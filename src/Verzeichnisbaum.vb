@@ -139,6 +139,7 @@ Public Class Verzeichnisbaum
         If e.KeyCode <> Keys.Enter Then Exit Sub
         treepath = Pfad.Text
         Splitten()
+        If Not gefunden Then WriteProt(treefehler, 0, "R")
         e.SuppressKeyPress = True
     End Sub
 

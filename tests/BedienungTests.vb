@@ -65,6 +65,7 @@ Public Class BedienungTests
     Public Sub Funktionstasten_UndHotspots()
         UI(Sub()
                Dim r As Rahmen = F.Rahmen
+               geändert = False
                r.KeyAction(New KeyEventArgs(Keys.Escape))
                r.KeyAction(New KeyEventArgs(Keys.F1))
                Assert.True(F.Hilfe.Visible)

@@ -139,4 +139,38 @@ Public Class BildTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Retusche_KopiertVonQuelleZuZiel()
+        UI(Sub()
+               Dim datei As String = Path.Combine(Ordner(), "zwei.png")
+               Using b As New Bitmap(400, 300)
+                   Using g As Graphics = Graphics.FromImage(b)
+                       g.Clear(Color.Blue)
+                       g.FillRectangle(Brushes.Red, 0, 0, 200, 300)
+                   End Using
+                   b.Save(datei, Drawing.Imaging.ImageFormat.Png)
+               End Using
+               Öffnen(datei)
+               Dim r As Rahmen = F.Rahmen
+               Beim(Of OptionenPinsel)(Sub(o) Klick(o.Beginnen))
+               Klick(r.Retusche)
+               Dim z As Rectangle = CType(GetType(Rahmen).GetField("ZoomRect", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(r), Rectangle)
+               Dim Bildpunkt = Function(x As Integer, y As Integer) New Point(z.X + x * z.Width \ 400, z.Y + y * z.Height \ 300)
+               Dim quelle As Point = Bildpunkt(100, 150), ziel As Point = Bildpunkt(300, 150)
+               Dim Schritt = Sub(p As Point, klick As Boolean)
+                                 Cursor.Position = r.PointToScreen(p)
+                                 If klick Then Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+                                 r.PBX.Refresh()
+                             End Sub
+               Schritt(quelle, False)
+               Schritt(ziel, True)
+               Schritt(ziel, True)
+               Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Right, 1, ziel.X, ziel.Y, 0))
+               Assert.False(Retuschieren)
+               Assert.Equal(Color.Red.ToArgb, BOri.GetPixel(300, 150).ToArgb)
+               Assert.Equal(Color.Blue.ToArgb, BOri.GetPixel(390, 150).ToArgb)
+               Cursor.Show()
+           End Sub)
+    End Sub
+
 End Class

@@ -32,7 +32,11 @@ Friend Module Programm
             bereit.WaitOne()
         End If
         ' A dialog that never closes must not stop the whole run.
-        Dim ar As IAsyncResult = Kontrolle.BeginInvoke(schritt)
+        ' Each test starts without unsaved changes, so no question waits for an answer it did not give.
+        Dim ar As IAsyncResult = Kontrolle.BeginInvoke(Sub()
+                                                           geändert = False
+                                                           schritt()
+                                                       End Sub)
         If Not ar.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("UI step")
         Kontrolle.EndInvoke(ar)
     End Sub
