@@ -116,6 +116,8 @@ Public Class BedienungTests
                Assert.EndsWith(vbLf & vbLf & "rote Zeile" & vbLf, t)
                F.Protokoll.RTP.Select(t.Length - 5, 3)
                Assert.Equal(Color.Red.ToArgb, F.Protokoll.RTP.SelectionColor.ToArgb)
+               F.Protokoll.Location = New Point(50, 60)
+               Assert.StartsWith("50;60;", RectProt)
            End Sub)
     End Sub
 

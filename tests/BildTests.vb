@@ -56,6 +56,10 @@ Public Class BildTests
                                         b.x2.Text = "10" : b.y2.Text = "20" : b.w2.Text = "100" : b.h2.Text = "500"
                                         Klick(b.B_Übernehmen)
                                         Assert.Equal(280D, b.PixH.Value)
+                                        b.O3.Checked = True
+                                        Antwort(True)
+                                        Klick(b.B_Merken)
+                                        Assert.Equal("10;20;100;280", b.x3.Text & ";" & b.y3.Text & ";" & b.w3.Text & ";" & b.h3.Text)
                                         b.PB1.Refresh()
                                         Klick(b.B_Anwenden)
                                     End Sub)
@@ -65,7 +69,7 @@ Public Class BildTests
                Neu400x300()
                Dim merk As String = ""
                Beim(Of Beschneiden)(Sub(b)
-                                        merk = b.x2.Text & ";" & b.O2.Checked & ";" & b.PixW.Value
+                                        merk = b.x3.Text & ";" & b.O3.Checked & ";" & b.PixW.Value
                                         b.Close()
                                     End Sub)
                Klick(r.Zuschneiden)
