@@ -69,6 +69,9 @@ Public Class DateiTests
                                         op.ThumbSize_CB.SelectedIndex = 0
                                         op.OptionAlle.Checked = True
                                         op.SubNodeSize_UD.Value = 2
+                                        Klick(op.HS1)
+                                        Assert.Contains("virtuelle Unterverzeichnisse", F.Hilfe.Inhalt.Text)
+                                        F.Hilfe.Close()
                                         op.Close()
                                     End Sub)
                Klick(ex.Optionen)
