@@ -82,6 +82,8 @@ Public Class ImportBildExp
         If Not Directory.Exists(VB.treepath) Then Return liste
         Dim alle() As String = Directory.GetFiles(VB.treepath)
         Array.Sort(alle)
+        ' A virtual sub-folder holds its share of all the folder's files.
+        If VB.BereichAnzahl > 0 Then alle = alle.Skip(VB.BereichVon).Take(VB.BereichAnzahl).ToArray
         For Each f As String In alle
             If ExpAlle = "J" Then
                 liste.Add(f)
@@ -95,10 +97,6 @@ Public Class ImportBildExp
                 End If
             Next
         Next
-        If VB.BereichAnzahl > 0 Then
-            Dim ganz As List(Of String) = New List(Of String)(alle)
-            liste = liste.FindAll(Function(f) ganz.IndexOf(f) >= VB.BereichVon And ganz.IndexOf(f) < VB.BereichVon + VB.BereichAnzahl)
-        End If
         Return liste
     End Function
 
