@@ -63,9 +63,9 @@ Partial Public Class Rahmen
     Private Sub RTB_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles RTB.KeyDown
 
         ' Every key, including navigation and function keys, marks the text as changed. That is
-        ' why the prompt says it could have been changed.
-        geändert = True
-        KeyAction(e)
+        ' why the prompt says it could have been changed. The form previews every key and runs
+        ' KeyAction itself.
+        If RTB.Visible Then geändert = True
 
     End Sub
 

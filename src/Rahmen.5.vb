@@ -147,6 +147,7 @@ Partial Public Class Rahmen
     Private Sub NichtDarstellbar(ByVal var As String)
         RTB.Visible = False
         WBC.Visible = False
+        WMP.Visible = False
         M_RTF.Visible = False
         M_TXT.Visible = False
         M_PIX.Visible = False
@@ -216,7 +217,6 @@ Partial Public Class Rahmen
 
         BOri = New Bitmap(B, New Size(ClientSize.Width, ClientSize.Height))
 
-        PBX.Visible = True
         BOriToPBX()
 
         ' The log line carries the file name, unlike the shorter text drawn under it.

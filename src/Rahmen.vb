@@ -291,6 +291,7 @@ Partial Public Class Rahmen
     Private Sub BOriToPBX()
         RegsToWin()
         If BOri Is Nothing Then Exit Sub
+        PBX.Visible = True
         PassOriToPBX_Back()
         Try
             GOri = Graphics.FromImage(BOri)
@@ -355,7 +356,7 @@ Partial Public Class Rahmen
     Private Sub DiaZeigen()
         Status.Text = CStr(CurSlide) & "/" & CStr(lastslide)
         DateiNameParts(SlideGrid.Rows(CurSlide - 1).Cells(1).Value.ToString)
-        Einlesen(DateiName)
+        DateiGewählt()
         ButtonsVorZurück()
     End Sub
 

@@ -19,7 +19,14 @@ Public Class BedienungTests
                Klick(r.Vorwärts)
                Assert.Equal("3/3", r.Status.Text)
                Assert.Equal(Path.Combine(o, "3.bmp"), DateiName)
+               Dim gefragt As Boolean = False
+               Beim(Of Entscheiden)(Sub(d)
+                                        gefragt = True
+                                        Klick(d.Nein)
+                                    End Sub)
+               geändert = True
                Klick(r.Zurück)
+               Assert.True(gefragt)
                Assert.Equal("2/3", r.Status.Text)
                r.Intervall.Text = "1"
                Rufe(r, "Intervall_KeyUp", r.Intervall, New KeyEventArgs(Keys.D1))
@@ -48,16 +55,28 @@ Public Class BedienungTests
            End Sub)
     End Sub
 
+    ''' <summary>Keys go to the text box as the window passes them: the form previews them first.</summary>
     <Fact>
-    Public Sub Esc_FragtBeiÄnderungUndZeigtStartbild()
+    Public Sub Esc_AusDemTextFragtBeiÄnderungUndZeigtStartbild()
         UI(Sub()
-               Öffnen(Bild(Path.Combine(Ordner(), "a.jpg"), 30, 20))
-               geändert = True
+               Dim datei As String = Path.Combine(Ordner(), "t.txt")
+               File.WriteAllText(datei, "x")
+               Öffnen(datei)
+               Dim rtb As RichTextBox = F.Rahmen.RTB
+               Dim Taste = Sub(k As Keys) GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rtb, New Object() {Message.Create(rtb.Handle, &H100, New IntPtr(k), IntPtr.Zero)})
+               Taste(Keys.F5)
+               Assert.False(deutsch)
+               Assert.True(geändert)
+               Taste(Keys.F5)
+               Assert.True(deutsch)
                Antwort(False)
-               F.Rahmen.KeyAction(New KeyEventArgs(Keys.Escape))
+               Taste(Keys.Escape)
                Assert.False(geändert)
                Assert.Equal("", DateiName)
                Assert.Equal(1440, BOri.Width)
+               Assert.True(F.Rahmen.PBX.Visible)
+               Taste(Keys.A)
+               Assert.False(geändert)
            End Sub)
     End Sub
 
