@@ -64,14 +64,13 @@ Public Class Ausgeben
         End If
     End Sub
 
-    Private Sub Option_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles O_AufDesktop.CheckedChanged, O_AllesFestlegen.CheckedChanged, O_PfadGleich.CheckedChanged, O_Überschreiben.CheckedChanged
+    Private Sub Option_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles O_AufDesktop.CheckedChanged, O_AllesFestlegen.CheckedChanged, O_PfadGleich.CheckedChanged, O_Überschreiben.CheckedChanged, O_Nutzerpfad.CheckedChanged, O_Clipboard.CheckedChanged
         AusgabeVariante()
     End Sub
     Private Sub AusgabeVariante()
         ' ladenOk is False during InitializeComponent, whose Checked = True raises CheckedChanged
         ' before Load. This guard skips that call.
         If Not ladenOk Then Exit Sub
-        If BOri Is Nothing Then Exit Sub
         O_PfadGleich.Enabled = True
         O_Überschreiben.Enabled = True
         O_AllesFestlegen.Enabled = True
@@ -161,7 +160,7 @@ Public Class Ausgeben
             FileName.BackColor = SystemColors.Control
             FileName.Text = ""
             ' Choosing the clipboard option copies BOri at once, before Save is pressed.
-            Clipboard.SetDataObject(BOri)
+            If Not BOri Is Nothing Then Clipboard.SetDataObject(BOri)
         End If
     End Sub
 

@@ -54,7 +54,9 @@ Public Class Farbauswahl
         Muster.BackColor = Color.FromArgb(c.R, c.G, c.B)
     End Sub
 
-    Private Sub Me_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    ''' <summary>The default instance is shown again and again, so each showing takes CommonColor anew.</summary>
+    Private Sub Me_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible Then Exit Sub
         If deutsch Then
             Text = "Farbauswahl"
             Abbruch.Text = "Abbruch"

@@ -158,7 +158,8 @@ Public Class OptionenPinsel
         RadZH = CInt(0.25 * ScalB * DiamPixel)
         ' Grundbreite is a percentage of RadO: 25 with RadO = 24 gives Grenze 6 and Ringdicke 18.
         Grenze = CInt(0.01 * Convert.ToDouble(Grundbreite.Value) * RadO)
-        Ringdicke = RadO - Grenze
+        ' At least 1, since painting and retouching divide by it (ground width 100 gives Grenze = RadO).
+        Ringdicke = Math.Max(1, RadO - Grenze)
 
         Deckkraft = CByte(2.55 * Convert.ToDouble(DeckkraftV.Value))
         Farbe = Malfarbe.BackColor

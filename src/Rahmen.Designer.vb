@@ -604,6 +604,7 @@ Partial Class Rahmen
         '
         'Ori
         '
+        Me.Ori.Enabled = False
         Me.Ori.Image = My.Resources.Resources.OriDis
         Me.Ori.Location = New System.Drawing.Point(220, 0)
         Me.Ori.Name = "Ori"
@@ -615,6 +616,7 @@ Partial Class Rahmen
         'Neu
         '
         Me.Neu.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Neu.Enabled = False
         Me.Neu.Image = My.Resources.Resources.NeuDis
         Me.Neu.Location = New System.Drawing.Point(248, 0)
         Me.Neu.Name = "Neu"

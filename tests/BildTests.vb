@@ -109,7 +109,10 @@ Public Class BildTests
         UI(Sub()
                Dim r As Rahmen = Neu400x300()
                Farbe = Color.Lime
-               Beim(Of OptionenPinsel)(Sub(o) Klick(o.Beginnen))
+               Beim(Of OptionenPinsel)(Sub(o)
+                                           o.Grundbreite.Value = 100
+                                           Klick(o.Beginnen)
+                                       End Sub)
                Klick(r.Pinsel)
                Assert.True(Malen)
                Dim mitte As New Point(r.ClientSize.Width \ 2, r.ClientSize.Height \ 2)

@@ -45,15 +45,21 @@ Public Class TextTests
                Klick(r.P_FontColor)
                Klick(r.P_Fonts)
                Assert.True(r.Schriften.Items.Count > 0)
-               Antwort(True)
+               Dim datei As String = DateiName
+               Dim angebot As New List(Of String)
                Beim(Of Ausgeben)(Sub(a)
-                                     a.VB.treepath = DateiPfad
-                                     a.VB.Splitten()
-                                     a.FileName.Text = DateiFName
+                                     a.O_PfadGleich.Checked = True
+                                     a.O_Nutzerpfad.Checked = True
+                                     a.O_Clipboard.Checked = True
+                                     angebot.Add(a.FileName.Text)
+                                     a.O_Nutzerpfad.Checked = True
+                                     angebot.Add(a.FileName.Text)
+                                     a.O_PfadGleich.Checked = True
                                      Klick(a.Speichern)
                                  End Sub)
                Klick(r.Speichern)
-               Öffnen(DateiName)
+               Assert.Equal({"", "r.rtf"}, angebot)
+               Öffnen(datei.Replace("r.rtf", "r_V.rtf"))
                rtb.Select(0, 3)
                Assert.Equal(FontStyle.Bold, rtb.SelectionFont.Style)
                Assert.Equal(größe + 2, rtb.SelectionFont.Size)
