@@ -104,10 +104,11 @@ Public Class ImportBildExp
     Private Sub Vorschau()
         Cursor = Cursors.WaitCursor
         Bilder.SuspendLayout()
-        For Each c As Control In Bilder.Controls
+        ' The old boxes go with their images, so that no later repaint draws a disposed image.
+        For Each c As Control In Bilder.Controls.Cast(Of Control).ToArray
             If TypeOf c Is PictureBox AndAlso CType(c, PictureBox).Image IsNot Nothing Then CType(c, PictureBox).Image.Dispose()
+            c.Dispose()
         Next
-        Bilder.Controls.Clear()
         Dim kante As Integer = {64, 100, 150}(Math.Min(3, Math.Max(1, Val(ThumbSize))) - 1)
         For Each f As String In Dateien()
             Dim pb As New PictureBox With {.Size = New Size(kante, kante + 16), .Tag = f, .Cursor = Cursors.Hand}
@@ -116,8 +117,9 @@ Public Class ImportBildExp
             AddHandler pb.Click, AddressOf Miniatur_Click
             Bilder.Controls.Add(pb)
         Next
-        Bilder.VerticalScroll.SmallChange = Zeilensprung * (kante + 22)
         Bilder.ResumeLayout()
+        ' Set after the layout, which resets it.
+        Bilder.VerticalScroll.SmallChange = Zeilensprung * (kante + 22)
         Cursor = Cursors.Default
     End Sub
 

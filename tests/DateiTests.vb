@@ -94,6 +94,31 @@ Public Class DateiTests
            End Sub)
     End Sub
 
+    ''' <summary>Rebuilt thumbnails leave no box with a disposed image; the scroll arrow jumps Zeilensprung rows.</summary>
+    <Fact>
+    Public Sub Explorer_NeuAufbauUndZeilensprung()
+        UI(Sub()
+               Dim o As String = Ordner()
+               For i As Integer = 1 To 60
+                   File.WriteAllText(Path.Combine(o, i & ".txt"), "x")
+               Next
+               Zeilensprung = 2
+               TreePath_Ein = o
+               F.Rahmen.KeyAction(New KeyEventArgs(Keys.F3))
+               Warten(400)
+               Dim ex As ImportBildExp = F.ImportBildExp
+               Dim alte() As Control = ex.Bilder.Controls.Cast(Of Control).ToArray
+               Rufe(ex, "Vorschau")
+               Dim sprung As Integer = ex.Bilder.VerticalScroll.SmallChange
+               Dim weg As Boolean = alte.All(Function(c) c.IsDisposed)
+               Zeilensprung = 1
+               ex.Close()
+               Assert.Equal(60, alte.Length)
+               Assert.True(weg)
+               Assert.Equal(2 * (alte(0).Width + 22), sprung)
+           End Sub)
+    End Sub
+
     <Fact>
     Public Sub Ausgeben_WeistFehlerAbUndSpeichertJedesPixelformat()
         UI(Sub()
