@@ -555,7 +555,7 @@ Partial Public Class Rahmen
                 If DistXY < Grenze Then
                     Alpha = Deckkraft
                 Else
-                    Alpha = CByte(Math.Max(0, Deckkraft - Deckkraft * (DistXY - Grenze) / Math.Max(1, Ringdicke)))
+                    Alpha = CByte(Math.Max(0, Deckkraft - Deckkraft * (DistXY - Grenze) / Ringdicke))
                 End If
                 XO = e + XQO : YO = b + YQO : XZ = e + XZO : YZ = b + YZO
                 If Not RO.Contains(XO, YO) Then Continue For
