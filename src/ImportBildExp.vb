@@ -154,8 +154,7 @@ Public Class ImportBildExp
 
     ''' <summary>Shows the chosen file in the main window.</summary>
     Private Sub Miniatur_Click(ByVal sender As Object, ByVal e As EventArgs)
-        DateiNameParts(CStr(CType(sender, PictureBox).Tag))
-        Rahmen.DateiGewählt()
+        Rahmen.DateiGewählt(CStr(CType(sender, PictureBox).Tag))
     End Sub
 
     Private Sub Optionen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Optionen.Click

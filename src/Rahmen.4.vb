@@ -277,7 +277,7 @@ Partial Public Class Rahmen
         End If
     End Sub
 
-    Public Sub DateiGewählt()
+    Public Sub DateiGewählt(Optional ByVal Gewählt As String = "")
 
         If geändert Then
             geändert = False
@@ -288,12 +288,14 @@ Partial Public Class Rahmen
             End If
             Entscheiden.ShowDialog()
             ' Choosing to save abandons loading the selected file. It must be selected again
-            ' afterwards.
+            ' afterwards; the slide list stays on the shown file.
             If AntwortJa Then
                 Ausgeben.ShowDialog()
+                SlideGridFüllen()
                 Exit Sub
             End If
         End If
+        If Gewählt <> "" Then DateiNameParts(Gewählt)
         M_Slideshow.Visible = True
         Einlesen(DateiName)
         SlideGridFüllen()

@@ -354,9 +354,7 @@ Partial Public Class Rahmen
     End Sub
 
     Private Sub DiaZeigen()
-        Status.Text = CStr(CurSlide) & "/" & CStr(lastslide)
-        DateiNameParts(SlideGrid.Rows(CurSlide - 1).Cells(1).Value.ToString)
-        DateiGewählt()
+        DateiGewählt(SlideGrid.Rows(CurSlide - 1).Cells(1).Value.ToString)
         ButtonsVorZurück()
     End Sub
 

@@ -28,6 +28,17 @@ Public Class BedienungTests
                Klick(r.Zurück)
                Assert.True(gefragt)
                Assert.Equal("2/3", r.Status.Text)
+               geändert = True
+               Antwort(True)
+               Dim angebot As String = ""
+               Beim(Of Ausgeben)(Sub(a)
+                                     a.O_Überschreiben.Checked = True
+                                     angebot = Path.Combine(a.VB.treepath, a.FileName.Text)
+                                     Klick(a.Abbruch)
+                                 End Sub)
+               Klick(r.Vorwärts)
+               Assert.Equal(Path.Combine(o, "2.png"), angebot)
+               Assert.Equal("2/3", r.Status.Text)
                r.Intervall.Text = "1"
                Rufe(r, "Intervall_KeyUp", r.Intervall, New KeyEventArgs(Keys.D1))
                Klick(r.Mode)
