@@ -355,7 +355,6 @@ Partial Public Class Rahmen
 
     Private Sub DiaZeigen()
         DateiGewählt(SlideGrid.Rows(CurSlide - 1).Cells(1).Value.ToString)
-        ButtonsVorZurück()
     End Sub
 
     Private Sub ButtonsVorZurück()
