@@ -173,7 +173,7 @@ Partial Public Class Beschneiden
         BCut = BOriZuschneiden()
         PB2Schrumpfen()
         Dim faktor As Single
-        faktor = PB2.ClientSize.Width / BCut.Width
+        If BCut IsNot Nothing Then faktor = PB2.ClientSize.Width / BCut.Width
         PB2.Image = BCut
     End Sub
 
@@ -531,7 +531,9 @@ Partial Public Class Beschneiden
     End Sub
 
     Private Sub B_Zuschneiden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Anwenden.Click
-        ' Takes BCut as last built by Schnittbild, and marks the image as changed.
+        ' Takes BCut as last built by Schnittbild, and marks the image as changed. A failed cut
+        ' keeps the dialog open.
+        If BCut Is Nothing Then Exit Sub
         Haupt.BOri = BCut
         Rahmen.Ori.Image = My.Resources.OriEn
         Rahmen.Ori.Enabled = True

@@ -49,12 +49,7 @@ Public Class ImportBildExp
         VB.deutsch = deutsch
         VB.SubNodeSize = SubNodeSize
         VB.TV.Nodes.Clear()
-        ' A leading "*" marks the stored folder as user-specific.
         If TreePath_Ein Is Nothing Then TreePath_Ein = ""
-        If TreePath_Ein.StartsWith("*") Then
-            TreePath_Ein = TreePath_Ein.Substring(1)
-            TreeUser_Ein = True
-        End If
         VB.treepath = TreePath_Ein
         VB.Splitten()
         If Not VB.gefunden Then

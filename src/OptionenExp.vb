@@ -90,8 +90,8 @@ Public Class OptionenExp
         SubNodeSize = Convert.ToInt32(SubNodeSize_UD.Value)
         ImportBildExp.VB.SubNodeSize = SubNodeSize
         ' Every item text in both languages starts with its size digit, so the first character is
-        ' stored back as ThumbSize. An empty combo text would make Substring throw.
-        ThumbSize = ThumbSize_CB.Text.Substring(0, 1)
+        ' stored back as ThumbSize. Any other text keeps the previous size.
+        If ThumbSize_CB.Text Like "[1-3]*" Then ThumbSize = ThumbSize_CB.Text.Substring(0, 1)
         Zeilensprung = Convert.ToInt32(Zeilensprung_UD.Value)
         If OptionSchnell.Checked Then SpeedVar = "S"
         If OptionLangsam.Checked Then SpeedVar = "L"

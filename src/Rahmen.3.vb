@@ -53,6 +53,9 @@ Partial Public Class Rahmen
             NoCDRom = CStr(subkey.GetValue("NoCDRom", "J"))
             Zeilensprung = CInt(subkey.GetValue("Zeilensprung", "1"))
             TreePath_Ein = CStr(subkey.GetValue("WorkDir", "C:\"))
+            ' A leading "*" marks the work folder as user-specific, as for ClipOutDir below.
+            TreeUser_Ein = TreePath_Ein.StartsWith("*")
+            If TreeUser_Ein Then TreePath_Ein = TreePath_Ein.Substring(1)
             RahmenColor = CStr(subkey.GetValue("RahmenColor", "240, 240, 240"))
             ' RahmenColor is stored as "r, g, b", and Token picks the fields by 1-based position.
             ' The default "240, 240, 240" gives a light grey. A component outside 0 to 255 makes
@@ -431,7 +434,6 @@ Partial Public Class Rahmen
             Entscheiden.ShowDialog()                ' Abfrage, ob die letzte Änderung gespeichert werden soll
             If AntwortJa Then
                 Ausgeben.ShowDialog()
-                Return
             End If
         End If
         TypenAusgeben()

@@ -424,7 +424,7 @@ Partial Public Class Rahmen
                         Dim BIS As IO.FileStream = Nothing
                         ' A missing or unreadable file throws here and ends in
                         ' NichtDarstellbar("E") instead of stopping the load.
-                        BIS = New IO.FileStream(file, IO.FileMode.Open)
+                        BIS = New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read)
                         BOri = FotoAusrichten(CType(Image.FromStream(BIS), Bitmap))
                         BIS.Close()
                         BOriToPBX()
@@ -503,6 +503,8 @@ Partial Public Class Rahmen
             End If
         Catch ARGEX As ArgumentException
             NichtDarstellbar("D")
+        Catch IOEX As IO.IOException
+            NichtDarstellbar("E")
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -524,6 +526,7 @@ Partial Public Class Rahmen
             ' Creating the COM object here only tests whether Excel can be started. On failure the
             ' user is told to disable the type under F2, and False stops the display.
             exapp = DirectCast(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+            exapp.Quit()
         Catch
             If deutsch Then
                 Kom = DateiFName & " kann nicht angezeigt werden! MS-Excel ist nicht verfügbar!"
@@ -575,6 +578,7 @@ Partial Public Class Rahmen
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
             Console.Beep(FRQ, DUR)
+            EXC.Quit()
             ConvertExcelToPDF = False
             Exit Function
         End Try

@@ -69,6 +69,7 @@ Partial Public Class Rahmen
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
             Console.Beep(Rahmen.FRQ, Rahmen.DUR)
+            Word.Quit()
             Return False
         End Try
 

@@ -56,10 +56,9 @@ Partial Public Class Rahmen
                         YO = b + YQO
                         XZ = e + XZO
                         YZ = b + YZO
-                        ' Exit For leaves only the inner loop, so the rest of this row is skipped
-                        ' once it leaves the image, but the next row is still tried.
-                        If Not RO.Contains(XO, YO) Then Exit For
-                        If Not RO.Contains(XZ, YZ) Then Exit For
+                        ' A point outside the image is skipped; the rest of the row is still tried.
+                        If Not RO.Contains(XO, YO) Then Continue For
+                        If Not RO.Contains(XZ, YZ) Then Continue For
                         COri = BOri.GetPixel(XO, YO)
                         CNeu = BNeu.GetPixel(XZ, YZ)
                         ' Alpha never drops below what BNeu already holds, so going over the same
@@ -90,8 +89,8 @@ Partial Public Class Rahmen
                     YO = b + YQO
                     XZ = e + XZO
                     YZ = b + YZO
-                    If Not RO.Contains(XO, YO) Then Exit For
-                    If Not RO.Contains(XZ, YZ) Then Exit For
+                    If Not RO.Contains(XO, YO) Then Continue For
+                    If Not RO.Contains(XZ, YZ) Then Continue For
                     COri = BOri.GetPixel(XO, YO)
                     CNeu = BNeu.GetPixel(XZ, YZ)
                     Alpha = Math.Max(Alpha, CNeu.A)
@@ -221,11 +220,10 @@ Partial Public Class Rahmen
             Dim xx As Integer = PConti.X - PStart.X
             Dim yy As Integer = PConti.Y - PStart.Y
 
-            ' The axis is chosen on the first Ctrl-move after a press, using signed offsets.
-            ' Example: right 5, down 1 gives 1 < 5, so horizontal. Left 5, down 1 gives 1 < -5
-            ' false, so vertical.
+            ' The axis is chosen on the first Ctrl-move after a press, by the larger offset.
+            ' Example: left 5, down 1 gives 1 < 5, so horizontal.
             If Richtung = "N" Then
-                If yy < xx Then
+                If Math.Abs(yy) < Math.Abs(xx) Then
                     Richtung = "H"
                 Else
                     Richtung = "V"

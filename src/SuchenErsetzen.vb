@@ -16,7 +16,7 @@ Public Class SuchenErsetzen
         Left = 0.5 * (Rahmen.ClientSize.Width - Width)
         TopMost = True
         First = True ' Die Suche hat noch nicht begonnen
-        ' The first search starts at the beginning of the text.
+        ' The first search starts at the beginning of the text, a backward one at its end.
         Position = 0 ' Anfangsposition des Textes
         B_NeuStarten.Enabled = False ' neu starten deaktivieren ..
         B_Ersetzen.Enabled = False ' .. und Suchen und Ersetzen
@@ -75,6 +75,8 @@ Public Class SuchenErsetzen
             .ScrollToCaret()
         End With
         Position = 0
+        First = True
+        gefunden = False
     End Sub
 
 
@@ -110,6 +112,7 @@ Public Class SuchenErsetzen
                 First = False ' ab jetzt nicht mehr der Fall
                 B_NeuStarten.Enabled = True ' Neu starten und Ersetzen
                 B_Ersetzen.Enabled = True ' sind jetzt aktiviert
+                If O_Rückwärts.Checked Then Position = Rahmen.RTB.TextLength
                 FindMyText() ' Suchen nach dem ersten Vorkommen
                 If Position >= 0 Then
                     Rahmen.RTB.SelectionStart = Position ' Gefundenen Text
@@ -130,6 +133,7 @@ Public Class SuchenErsetzen
                     Protokoll.WindowState = FormWindowState.Normal
                     Console.Beep(1000, 100)
                     Position = 0
+                    First = True
                 End If
             Else
                 With Rahmen.RTB
@@ -168,9 +172,9 @@ Public Class SuchenErsetzen
                     WriteProt(Kom, 1, "R")
                     Protokoll.WindowState = FormWindowState.Normal
                     Console.Beep(1000, 100)
-                    ' Resetting to 0 makes the next search start again at the beginning of the
-                    ' text.
+                    ' The next search starts anew, at the beginning of the text.
                     Position = 0
+                    First = True
                 End If
             End If
         Catch ex As Exception
@@ -254,6 +258,7 @@ Public Class SuchenErsetzen
             End If
         End With
         LängeS = Suchtext.Text.Length
+        SetFinds() ' Optionen festlegen
         Position = 0
         Do
             ' The loop ends only when Find reports a miss (-1).

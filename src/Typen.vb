@@ -144,8 +144,7 @@ Public Class Typen
             Entscheiden.ShowDialog()
             If Not AntwortJa Then Exit Sub
             Grid.Rows.RemoveAt(i)
-            ' Brings the arrays back in line with the grid, as the duplicate check on closing
-            ' reads TYP by row index.
+            ' Brings the arrays back in line with the grid.
             GridToArrays()
         End If
 
@@ -273,11 +272,10 @@ Public Class Typen
                 e.Cancel = True
                 Exit Sub
             End If
-            ' Duplicates are looked up in TYP, holding the values of the last load or
-            ' GridToArrays, skipping the row's own index.
-            For j = 0 To TYP.Length - 1
+            ' Duplicates are looked up in the other rows of the grid, as they stand now.
+            For j = 0 To Grid.Rows.Count - 1
                 If i = j Then Continue For
-                If eingabe = TYP(j) Then
+                If eingabe = Convert.ToString(Grid.Rows(j).Cells(0).Value).ToLower Then
                     If deutsch Then
                         Kom = "Der Dateityp '" & eingabe & "' existiert mehrfach!"
                     Else

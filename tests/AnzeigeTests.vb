@@ -104,6 +104,13 @@ Public Class AnzeigeTests
                File.WriteAllText(Path.Combine(o, "kaputt.png"), "kein Bild")
                Öffnen(Path.Combine(o, "kaputt.png"))
                Assert.Contains("kaputt.png bringt Lesefehler", Log())
+               Öffnen(Path.Combine(o, "weg.txt"))
+               Assert.EndsWith("weg.txt bringt Lesefehler", Log().TrimEnd)
+               Assert.Equal(Cursors.Default, F.Rahmen.Cursor)
+               Using leser As New FileStream(Bild(Path.Combine(o, "gelesen.jpg"), 20, 20), FileMode.Open, FileAccess.Read, FileShare.Read)
+                   Öffnen(leser.Name)
+               End Using
+               Assert.Equal(20, BOri.Width)
                Dim i As Integer = Array.IndexOf(TYP, ".png")
                AKT(i) = 0
                Öffnen(Bild(Path.Combine(o, "b.png"), 20, 20))

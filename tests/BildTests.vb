@@ -86,6 +86,11 @@ Public Class BildTests
                Assert.Equal(New Rectangle(160, 130, 140, 70), Rufe(b, "PropRect", 150, 150))
                PVar = "UR"
                Assert.Equal(New Rectangle(100, 100, 220, 110), Rufe(b, "PropRect", 320, 210))
+               GetType(Beschneiden).GetField("R", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(b, New Rectangle(0, 0, 0, 100))
+               Rufe(b, "Schnittbild")
+               Assert.Null(b.PB2.Image)
+               Klick(b.B_Anwenden)
+               Assert.NotNull(BOri)
            End Sub)
     End Sub
 
@@ -176,6 +181,13 @@ Public Class BildTests
                Assert.False(Retuschieren)
                Assert.Equal(Color.Red.ToArgb, BOri.GetPixel(300, 150).ToArgb)
                Assert.Equal(Color.Blue.ToArgb, BOri.GetPixel(390, 150).ToArgb)
+               Beim(Of OptionenPinsel)(Sub(o) Klick(o.Beginnen))
+               Klick(r.Retusche)
+               Schritt(Bildpunkt(390, 150), False)
+               Schritt(Bildpunkt(2, 150), True)
+               Schritt(Bildpunkt(2, 150), True)
+               Rufe(r, "PBX_MouseDown", r.PBX, New MouseEventArgs(MouseButtons.Right, 1, ziel.X, ziel.Y, 0))
+               Assert.Equal(Color.Blue.ToArgb, BOri.GetPixel(2, 150).ToArgb)
                Cursor.Show()
            End Sub)
     End Sub

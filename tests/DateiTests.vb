@@ -8,7 +8,7 @@ Public Class DateiTests
         UI(Sub()
                Rufe(F.Rahmen, "TypenEinlesen")
                Dim meldungen As New List(Of String)
-               Dim zeilen As Integer
+               Dim zeilen As Integer, erste As Object = Nothing
                Beim(Of Typen)(Sub(t)
                                   Klick(t.B_Neu)
                                   Dim neu As DataGridViewRow = t.Grid.Rows(t.Grid.Rows.Count - 1)
@@ -21,17 +21,26 @@ Public Class DateiTests
                                   neu.Cells(0).Value = ".ABC"
                                   Rufe(t, "Grid_CellContentClick", t.Grid, New DataGridViewCellEventArgs(2, neu.Index))
                                   Klick(t.B_Neu)
+                                  t.Grid.Rows(t.Grid.Rows.Count - 1).Cells(0).Value = ".ABC"
+                                  t.Grid.Rows(t.Grid.Rows.Count - 1).Cells(1).Value = "Pixel"
+                                  t.Close()
+                                  meldungen.Add(Log().TrimEnd.Split(vbLf).Last)
                                   t.Grid.CurrentCell = t.Grid.Rows(t.Grid.Rows.Count - 1).Cells(0)
                                   Antwort(True)
                                   Klick(t.B_Löschen)
                                   zeilen = t.Grid.Rows.Count
+                                  erste = t.Grid.Rows(0).Cells(0).Value
+                                  t.Grid.Rows(0).Cells(0).Value = t.Grid.Rows(1).Cells(0).Value
+                                  t.Grid.Rows(1).Cells(0).Value = erste
                                   t.Close()
                               End Sub)
                Dim vorher As Integer = TYP.Length
                F.Rahmen.KeyAction(New KeyEventArgs(Keys.F2))
                Assert.Equal({"In Zeile " & (vorher + 1) & " fehlt Prototyp", "Der Dateityp . hat nicht die erforderliche Länge",
-                             "Der Dateityp 'abc' muss mit einem Punkt beginnen!", "Der Dateityp '.jpg' existiert mehrfach!"}, meldungen)
+                             "Der Dateityp 'abc' muss mit einem Punkt beginnen!", "Der Dateityp '.jpg' existiert mehrfach!",
+                             "Der Dateityp '.abc' existiert mehrfach!"}, meldungen)
                Assert.Equal(vorher + 1, zeilen)
+               Assert.Equal(erste, TYP(1))
                Assert.Equal(vorher + 1, TYP.Length)
                Assert.Equal(".abc", TYP.Last)
                Assert.Equal(0, AKT.Last)
@@ -86,6 +95,12 @@ Public Class DateiTests
                ex.VB.TV.SelectedNode = virtuell
                Warten(400)
                Assert.Equal(1, ex.Bilder.Controls.Count)
+               Beim(Of OptionenExp)(Sub(op)
+                                        op.ThumbSize_CB.Text = ""
+                                        op.Close()
+                                    End Sub)
+               Klick(ex.Optionen)
+               Assert.Equal("1", ThumbSize)
                Finally
                    ExpAlle = "N"
                    SubNodeSize = 100
@@ -190,15 +205,24 @@ Public Class DateiTests
     Public Sub Schließen_SchreibtEinstellungenUndTypen()
         UI(Sub()
                Öffnen(Bild(Path.Combine(Ordner(), "a.jpg"), 20, 20))
+               Dim o As String = Ordner()
                Sprache = "1"
-               TreePath_Ein = "/tmp/"
+               TreePath_Ein = o
                TreeUser_Ein = True
+               geändert = True
+               Antwort(True)
+               Beim(Of Ausgeben)(Sub(a) Klick(a.Abbruch))
                Rufe(F.Rahmen, "Me_FormClosing", F.Rahmen, New FormClosingEventArgs(CloseReason.UserClosing, False))
                Sprache = "0"
-               Dim k As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\FastImageViewer")
+               Dim k As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\FastImageViewer", True)
                Assert.Equal("1", k.GetValue("Sprache"))
-               Assert.Equal("*/tmp/", k.GetValue("WorkDir"))
+               Assert.Equal("*" & o, k.GetValue("WorkDir"))
                Assert.StartsWith("Programm=" & PROGNAME, File.ReadAllText(UserAppDataFIVTypen))
+               k.SetValue("Sprache", "0")
+               TreeUser_Ein = False
+               Rufe(F.Rahmen, "MyBase_Load")
+               Assert.Equal(o, TreePath_Ein)
+               Assert.True(TreeUser_Ein)
            End Sub)
     End Sub
 

@@ -94,6 +94,25 @@ Public Class TextTests
                se.O_Vorwärts.Checked = True
                Klick(se.B_AlleErsetzen)
                Assert.Equal("Omega beta alphabet Omega", rtb.Text.TrimEnd)
+               Klick(se.B_NeuStarten)
+               Klick(se.B_Ersetzen)
+               Assert.Equal("Omega beta alphabet Omega", rtb.Text.TrimEnd)
+               se.C_GanzeWorte.Checked = False
+               se.Suchtext.Text = "Omega"
+               Klick(se.B_Suchen)
+               Assert.Equal(0, rtb.SelectionStart)
+               se.C_GroßKlein.Checked = False
+               se.Suchtext.Text = "omega"
+               se.Ersatztext.Text = "Z"
+               Klick(se.B_AlleErsetzen)
+               Assert.Equal("Z beta alphabet Z", rtb.Text.TrimEnd)
+               se.Close()
+               Klick(F.Rahmen.Ersetzen)
+               se = F.SuchenErsetzen
+               se.O_Rückwärts.Checked = True
+               se.Suchtext.Text = "b"
+               Klick(se.B_Suchen)
+               Assert.Equal(12, rtb.SelectionStart)
                se.Close()
            End Sub)
     End Sub
