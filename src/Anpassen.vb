@@ -61,6 +61,8 @@ Public Class Anpassen
         End If
         PB2.Height = PB1.Height : PB2.Width = PB1.Width : PB2.Top = PB1.Top : PB2.Left = PB1.Left
 
+        ' The copies of the last opening are released first.
+        If BPic IsNot Nothing Then BPic.Dispose() : PB1.Image.Dispose() : PB2.Image.Dispose()
         ' The preview works on this copy scaled to the box, so each scroll redraws quickly. Every
         ' redraw starts from it, so changes never stack up.
         BPic = New Bitmap(BOri, New Size(PB1.Width, PB1.Height)) 'Speichern des skalierten Originals
@@ -113,9 +115,9 @@ Public Class Anpassen
 
     Private Sub HScrollBars_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HS1.Scroll, HS2.Scroll, HS3.Scroll, HS4.Scroll, HS5.Scroll, HS6.Scroll
 
-        H.Text = 4 * HS1.Value
-        K.Text = 4 * HS2.Value
-        G.Text = 4 * HS3.Value
+        H.Text = HS1.Value
+        K.Text = HS2.Value
+        G.Text = HS3.Value
         Rd.Text = 4 * HS4.Value
         Gr.Text = 4 * HS5.Value
         Bl.Text = 4 * HS6.Value

@@ -246,6 +246,7 @@ Public Class Ausgeben
                 Dim Grafik As Graphics = Graphics.FromImage(NB)
                 Grafik.DrawImage(BOri, 0, 0, BOri.Width, BOri.Height)
                 SaveCompJPEG(OutFileName, NB, 95)
+                Grafik.Dispose() : NB.Dispose()
             Case "Text"
                 ' RTF keeps its formatting but drops embedded objects. Any other text type is
                 ' written as plain text.

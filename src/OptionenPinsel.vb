@@ -129,6 +129,7 @@ Public Class OptionenPinsel
         End If
         If Kreis = True Then g.DrawEllipse(StiftLinie, Rect)
         If Kreis = False Then g.DrawRectangle(Pens.Blue, Rect)
+        BrushGewählt.Dispose() : BrushAnderer.Dispose() : StiftLinie.Dispose()
     End Sub
 
     Private Sub Beginnen_Click(ByVal sender As Object, ByVal e As EventArgs) _

@@ -225,6 +225,7 @@ Partial Public Class Rahmen
                     RAR(ietyp) = zeile
                 End If
             Loop
+            aReader.Close()
             ' The four arrays run parallel to RAR, so index ix in each belongs to the same record.
             ReDim TYP(RAR.Length - 1)           ' Extension / Suffix
             ReDim PTP(RAR.Length - 1)           ' Typebeschreibung
@@ -241,7 +242,6 @@ Partial Public Class Rahmen
                 AKT(ix) = CInt(Token(RAR(ix), 3, "|"))
                 VER(ix) = CInt(Token(RAR(ix), 4, "|"))
             Next ix
-            aReader.Close()
         Catch ex As Exception
             If deutsch Then
                 Kom = "Fehler bei Einlesen Typen" & vbNewLine & ex.Message
@@ -258,11 +258,12 @@ Partial Public Class Rahmen
     ''' </summary>
     Private Sub TypenAusgeben()
         Dim i As Integer = 0
+        Dim bWriter As System.IO.StreamWriter = Nothing
         Try
             Cursor = Cursors.WaitCursor
             ' The file is overwritten in full. Only RAR is written; TYP, PTP, AKT and VER are
             ' rebuilt from it on the next read.
-            Dim bWriter As System.IO.StreamWriter = New System.IO.StreamWriter(UserAppDataFIVTypen)
+            bWriter = New System.IO.StreamWriter(UserAppDataFIVTypen)
             ' Both header lines start with "Pro" and "Zei", so TypenEinlesen skips them on
             ' reading.
             bWriter.WriteLine("Programm=" & PROGNAME & " " & PROGVERSION)
@@ -271,7 +272,6 @@ Partial Public Class Rahmen
             For i = 0 To RAR.Length - 1
                 bWriter.WriteLine(RAR(i))
             Next
-            bWriter.Close()
         Catch ex As Exception
             If deutsch Then
                 Kom = "Fehler bei ParameterToFile" & vbNewLine & ex.Message
@@ -279,6 +279,8 @@ Partial Public Class Rahmen
                 Kom = "Error by ParameterToFile" & vbNewLine & ex.Message
             End If
             MessageBox.Show(Kom, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        Finally
+            If bWriter IsNot Nothing Then bWriter.Close()
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -358,6 +360,7 @@ Partial Public Class Rahmen
             ToolTip1.SetToolTip(Vorwärts, "Folgendes Bild")
             ToolTip1.SetToolTip(Intervall, "Sekunden für automatisches Weiterschalten")
             ToolTip1.SetToolTip(Mode, "Automatisch / Individuell")
+            ToolTip1.SetToolTip(WinSize, "Vollbild / Fenster")
 
             SlideGrid.Columns(0).HeaderText = "Lfd. Nr"
             SlideGrid.Columns(1).HeaderText = "Vollständiger Dateiname"

@@ -27,6 +27,7 @@ Partial Public Class Rahmen
         ' Kopie des Originalbildes: KBMP, KG -> Graphik-Objekt des Kopie
         KBMP = New Bitmap(Anzeige.ClientSize.Width, Anzeige.ClientSize.Height)
         KG = Graphics.FromImage(KBMP)
+        If Anzeige.BackgroundImage IsNot Nothing Then Anzeige.BackgroundImage.Dispose()
         ' A quarter of the image border. Example: RandXZ 40 gives a 10 pixel inset. The bars at
         ' top and bottom span SW - 2*Bw, so they stop Bw short of each side.
         Bw = 0.25 * RandXZ
@@ -43,6 +44,7 @@ Partial Public Class Rahmen
         Anzeige.BackgroundImage = KBMP
         ' weg mit dem Bild
         Anzeige.Image = Nothing
+        KG.Dispose()
     End Sub
 #End Region
 
@@ -420,8 +422,8 @@ Partial Public Class Rahmen
                     geändert = False
                     PBX.Visible = True                  ' PBX ON
                     M_PIX.Visible = True                ' Men Pixel ON
+                    Dim BIS As IO.FileStream = Nothing
                     Try
-                        Dim BIS As IO.FileStream = Nothing
                         ' A missing or unreadable file throws here and ends in
                         ' NichtDarstellbar("E") instead of stopping the load.
                         BIS = New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read)
@@ -429,6 +431,7 @@ Partial Public Class Rahmen
                         BIS.Close()
                         BOriToPBX()
                     Catch Fehler As Exception
+                        If BIS IsNot Nothing Then BIS.Close()
                         BOri = Nothing
                         NichtDarstellbar("E")
                         Refresh()

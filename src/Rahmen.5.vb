@@ -206,6 +206,7 @@ Partial Public Class Rahmen
             End If
         End If
 
+        F.Dispose() : DStrB.Dispose()
         F = New Font("Microsoft Sans Serif", 24)
         DStrF = New StringFormat()
         DStrF.LineAlignment = StringAlignment.Center
@@ -217,6 +218,7 @@ Partial Public Class Rahmen
         G.DrawString(Kom, F, DStrB, DStrX, DStrY, DStrF)
 
         BOri = New Bitmap(B, New Size(ClientSize.Width, ClientSize.Height))
+        G.Dispose() : B.Dispose() : F.Dispose() : DStrB.Dispose()
 
         BOriToPBX()
 

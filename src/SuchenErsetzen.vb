@@ -138,7 +138,7 @@ Public Class SuchenErsetzen
             Else
                 With Rahmen.RTB
                     .SelectionStart = Position ' Vorgefundenen Text
-                    .SelectionLength = LängeE ' in Ausgangsfarbe
+                    .SelectionLength = LängeS ' in Ausgangsfarbe
                     .SelectionColor = SFColor ' zurückfärben
                     .SelectionBackColor = SBColor
                     .Refresh()
@@ -218,9 +218,11 @@ Public Class SuchenErsetzen
         SetFinds() ' Optionen festlegen
         Try
             ' SelectedText replaces the selection that B_Suchen set on the match. gefunden is
-            ' cleared so a second press without a new search does not replace again.
+            ' cleared so a second press without a new search does not replace again. A forward
+            ' search goes on after the inserted text.
             If gefunden Then
                 Rahmen.RTB.SelectedText = Ersatztext.Text
+                If Not O_Rückwärts.Checked Then Position += Math.Max(LängeE - 1, 0)
                 gefunden = False
             Else
                 If deutsch Then
