@@ -218,8 +218,8 @@ Public Class SuchenErsetzen
         SetFinds() ' Optionen festlegen
         Try
             ' SelectedText replaces the selection that B_Suchen set on the match. gefunden is
-            ' cleared so a second press without a new search does not replace again. A forward
-            ' search goes on after the inserted text.
+            ' cleared so a second press without a new search does not replace again. The next
+            ' forward search moves one on from Position itself, so it starts after the inserted text.
             If gefunden Then
                 Rahmen.RTB.SelectedText = Ersatztext.Text
                 If Not O_Rückwärts.Checked Then Position += Math.Max(LängeE - 1, 0)
