@@ -188,7 +188,7 @@ Public Class Ausgeben
                 Kom = "Edit the name of the output file or cancel!"
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             exitOk = False : Exit Sub
         End If
 
@@ -197,7 +197,7 @@ Public Class Ausgeben
                 Kom = "Select a usable path or cancel!"
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             exitOk = False : Exit Sub
         End If
 
@@ -208,7 +208,7 @@ Public Class Ausgeben
                 Kom = "The file type can not be changed!"
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             exitOk = False : Exit Sub
         End If
 
@@ -218,7 +218,7 @@ Public Class Ausgeben
                 Kom = "You have no write access for the output file to the directory " & VB.treepath & vbCrLf & "Cancel or choose a different path!"
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             exitOk = False : Exit Sub
         End If
 

@@ -151,7 +151,7 @@ Partial Public Class Beschneiden
             End If
             Haupt.WriteProt(Haupt.Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
         End Try
     End Sub
 
@@ -208,7 +208,7 @@ Partial Public Class Beschneiden
             End If
             Haupt.WriteProt(Haupt.Kom, 1, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
         End Try
     End Function
 
@@ -424,7 +424,7 @@ Partial Public Class Beschneiden
                 End If
                 Haupt.WriteProt(Haupt.Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
 
             If PixX.Value < 0 Then
@@ -436,7 +436,7 @@ Partial Public Class Beschneiden
                 End If
                 Haupt.WriteProt(Haupt.Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
 
 
@@ -457,7 +457,7 @@ Partial Public Class Beschneiden
                 End If
                 Haupt.WriteProt(Haupt.Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
             If PixY.Value < 0 Then
                 PixY.Value = 0
@@ -468,7 +468,7 @@ Partial Public Class Beschneiden
                 End If
                 Haupt.WriteProt(Haupt.Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
 
             R.Y = PixY.Value
@@ -486,7 +486,7 @@ Partial Public Class Beschneiden
                 Else
                     Haupt.Kom = "Impact right"
                 End If
-                Haupt.WriteProt(Haupt.Kom, 0, "R") : Protokoll.WindowState = FormWindowState.Normal : Console.Beep(1000, 100)
+                Haupt.WriteProt(Haupt.Kom, 0, "R") : Protokoll.WindowState = FormWindowState.Normal : Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
 
             R.Width = PixW.Value
@@ -506,7 +506,7 @@ Partial Public Class Beschneiden
                 End If
                 Haupt.WriteProt(Haupt.Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
 
             R.Height = PixH.Value

@@ -93,7 +93,7 @@ Public Class SuchenErsetzen
                 End If
                 WriteProt(Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 Exit Sub
             End If
             SetFinds() ' Optionen festlegen
@@ -131,7 +131,7 @@ Public Class SuchenErsetzen
                     End If
                     WriteProt(Kom, 1, "R")
                     Protokoll.WindowState = FormWindowState.Normal
-                    Console.Beep(1000, 100)
+                    Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                     Position = 0
                     First = True
                 End If
@@ -171,7 +171,7 @@ Public Class SuchenErsetzen
                     End If
                     WriteProt(Kom, 1, "R")
                     Protokoll.WindowState = FormWindowState.Normal
-                    Console.Beep(1000, 100)
+                    Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                     ' The next search starts anew, at the beginning of the text.
                     Position = 0
                     First = True
@@ -185,7 +185,7 @@ Public Class SuchenErsetzen
             End If
             WriteProt(Kom, 1, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
         End Try
     End Sub
 
@@ -212,7 +212,7 @@ Public Class SuchenErsetzen
             End If
             WriteProt(Kom, 0, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             Exit Sub
         End If
         SetFinds() ' Optionen festlegen
@@ -232,7 +232,7 @@ Public Class SuchenErsetzen
                 End If
                 WriteProt(Kom, 1, "R")
                 Protokoll.WindowState = FormWindowState.Normal
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
             End If
             geändert = True
         Catch ex As Exception
@@ -243,7 +243,7 @@ Public Class SuchenErsetzen
             End If
             WriteProt(Kom, 1, "R")
             Protokoll.WindowState = FormWindowState.Normal
-            Console.Beep(1000, 100)
+            Console.Beep(Rahmen.FRQ, Rahmen.DUR)
         End Try
     End Sub
 

@@ -206,7 +206,7 @@ Public Class Typen
                 End If
                 Protokoll.WindowState = FormWindowState.Normal
                 WriteProt(Kom, 0, "R")
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -218,7 +218,7 @@ Public Class Typen
                 End If
                 Protokoll.WindowState = FormWindowState.Normal
                 WriteProt(Kom, 0, "R")
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -230,7 +230,7 @@ Public Class Typen
                 End If
                 Protokoll.WindowState = FormWindowState.Normal
                 WriteProt(Kom, 0, "R")
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -242,7 +242,7 @@ Public Class Typen
                 End If
                 Protokoll.WindowState = FormWindowState.Normal
                 WriteProt(Kom, 0, "R")
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -256,7 +256,7 @@ Public Class Typen
                 End If
                 Protokoll.WindowState = FormWindowState.Normal
                 WriteProt(Kom, 0, "R")
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -268,7 +268,7 @@ Public Class Typen
                 End If
                 Protokoll.WindowState = FormWindowState.Normal
                 WriteProt(Kom, 0, "R")
-                Console.Beep(1000, 100)
+                Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -283,7 +283,7 @@ Public Class Typen
                     End If
                     Protokoll.WindowState = FormWindowState.Normal
                     WriteProt(Kom, 0, "R")
-                    Console.Beep(1000, 100)
+                    Console.Beep(Rahmen.FRQ, Rahmen.DUR)
                     e.Cancel = True
                     Exit Sub
                 End If
