@@ -168,11 +168,11 @@ Public Class Anpassen
 
         Dim BOutp As New Bitmap(BInp.Width, BInp.Height, Imaging.PixelFormat.Format24bppRgb)
 
-        Using IATTemp As New Imaging.ImageAttributes, GDauCop As Graphics = Graphics.FromImage(BOutp)
+        Using IATTemp As New Imaging.ImageAttributes, GOutp As Graphics = Graphics.FromImage(BOutp)
 
             IATTemp.SetColorMatrix(ColorMatrix)
             IATTemp.SetGamma(Gamma)
-            GDauCop.DrawImage(BInp, New Rectangle(0, 0, BInp.Width, BInp.Height), _
+            GOutp.DrawImage(BInp, New Rectangle(0, 0, BInp.Width, BInp.Height), _
                0, 0, BInp.Width, BInp.Height, GraphicsUnit.Pixel, IATTemp)
         End Using
 
@@ -203,7 +203,7 @@ Public Class Anpassen
     End Sub
 
 
-    Private Sub B_Rücksetzen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Zurücksetzen.Click
+    Private Sub B_Zurücksetzen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Zurücksetzen.Click
 
         ' Setting Value in code does not raise Scroll, so the labels and the preview are refreshed
         ' by hand.

@@ -31,7 +31,7 @@ Partial Public Class Beschneiden
         InitializeComponent()
         AddHandler Me.Load, AddressOf Me_Load
         AddHandler PB1.Paint, AddressOf PB1_Paint
-        AddHandler B_Übernehmen.Click, AddressOf B_Übernehmen_Click_1
+        AddHandler B_Übernehmen.Click, AddressOf B_Übernehmen_Click
     End Sub
 
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -389,7 +389,7 @@ Partial Public Class Beschneiden
     End Function
 
     ' --------------------keyDown Shift-----------------------
-    Private Sub Rahmen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so the form sees Shift before the focused NumericUpDown does. The step
         ' drops to one pixel while Shift is down.
         If e.Shift Then
@@ -530,7 +530,7 @@ Partial Public Class Beschneiden
         CmH.Text = PixToCm(PixH.Text)
     End Sub
 
-    Private Sub B_Zuschneiden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Anwenden.Click
+    Private Sub B_Anwenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Anwenden.Click
         ' Takes BCut as last built by Schnittbild, and marks the image as changed. A failed cut
         ' keeps the dialog open.
         If BCut Is Nothing Then Exit Sub
@@ -744,7 +744,7 @@ Partial Public Class Beschneiden
     End Sub
 
     ''' <summary>Takes the checked memo preset into the frame, kept inside the picture.</summary>
-    Private Sub B_Übernehmen_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub B_Übernehmen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim t() As TextBox = {x1, y1, w1, h1}
         If O2.Checked Then t = {x2, y2, w2, h2}
         If O3.Checked Then t = {x3, y3, w3, h3}

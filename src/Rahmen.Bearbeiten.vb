@@ -574,7 +574,7 @@ Partial Public Class Rahmen
 #Region "Drop in the Form"
 
     Private Sub Me_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
-        Dim Error1 As Boolean = False
+        Dim Fehler As Boolean = False
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim Dateien() As String = CType(e.Data.GetData("FileDrop", False), String())
@@ -589,7 +589,7 @@ Partial Public Class Rahmen
                 WriteProt(Kom, 0, "R")
                 Protokoll.WindowState = FormWindowState.Normal
                 Console.Beep(FRQ, DUR)
-                Error1 = True
+                Fehler = True
             Else
                 Dim AktFileName As String = Dateien(0)
                 Dim AktFile As FileInfo = New FileInfo(AktFileName)
@@ -616,7 +616,7 @@ Partial Public Class Rahmen
                         End If
                         Protokoll.WindowState = FormWindowState.Normal
                         Console.Beep(FRQ, DUR)
-                        Error1 = True
+                        Fehler = True
                     End If
                 End If
 
@@ -624,7 +624,7 @@ Partial Public Class Rahmen
         End If
 
         ' The effect set here decides whether the drop is accepted. None rejects it.
-        If Error1 = False Then
+        If Fehler = False Then
             e.Effect = DragDropEffects.All
         Else
             e.Effect = DragDropEffects.None

@@ -60,10 +60,10 @@ Partial Public Class Rahmen
             ' RahmenColor is stored as "r, g, b", and Token picks the fields by 1-based position.
             ' The default "240, 240, 240" gives a light grey. A component outside 0 to 255 makes
             ' FromArgb throw, which skips the rest of loading via the Catch.
-            Dim rstr As Int16 = CShort(Token(RahmenColor, 1, ","))
-            Dim gstr As Int16 = CShort(Token(RahmenColor, 2, ","))
-            Dim bstr As Int16 = CShort(Token(RahmenColor, 3, ","))
-            BackColor = Color.FromArgb(rstr, gstr, bstr)
+            Dim rot As Int16 = CShort(Token(RahmenColor, 1, ","))
+            Dim grün As Int16 = CShort(Token(RahmenColor, 2, ","))
+            Dim blau As Int16 = CShort(Token(RahmenColor, 3, ","))
+            BackColor = Color.FromArgb(rot, grün, blau)
 
             Dim UP As String = Environment.GetEnvironmentVariable("USERPROFILE").ToString
             If Not UP.EndsWith("\") Then UP = BSlash(UP)

@@ -53,7 +53,7 @@ Public Class Typen
     Private Sub GridToArrays()
 
         Dim i As Integer
-        Dim sp1, sp2, pr As String
+        Dim sp1, aktiv, verbunden As String
         sp1 = ""
 
 
@@ -67,22 +67,22 @@ Public Class Typen
         For i = 0 To Grid.Rows.Count - 1
             ' EditedFormattedValue also catches a checkbox state not yet committed.
             If Convert.ToBoolean(Grid.Rows(i).Cells(2).EditedFormattedValue) Then
-                sp2 = "1"
+                aktiv = "1"
             Else
-                sp2 = "0"
+                aktiv = "0"
             End If
             If Convert.ToBoolean(Grid.Rows(i).Cells(3).EditedFormattedValue) Then
-                pr = "1"
+                verbunden = "1"
             Else
-                pr = "0"
+                verbunden = "0"
             End If
 
             ' An entry looks like ".jpg|Pixel|1|0": type, prototype, activated, linked.
-            RAR(i) = Grid.Rows(i).Cells(0).Value.ToString & "|" & Grid.Rows(i).Cells(1).Value.ToString & "|" & sp2 & "|" & pr
+            RAR(i) = Grid.Rows(i).Cells(0).Value.ToString & "|" & Grid.Rows(i).Cells(1).Value.ToString & "|" & aktiv & "|" & verbunden
             TYP(i) = Grid.Rows(i).Cells(0).Value.ToString
             PTP(i) = Grid.Rows(i).Cells(1).Value.ToString
-            AKT(i) = CInt(sp2)
-            VER(i) = CInt(pr)
+            AKT(i) = CInt(aktiv)
+            VER(i) = CInt(verbunden)
         Next
 
 
