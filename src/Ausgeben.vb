@@ -125,7 +125,7 @@ Public Class Ausgeben
         End If
 
         If O_Nutzerpfad.Checked Then
-            Dim nutzer As String = Environment.GetEnvironmentVariable("USERPROFILE").ToString
+            Dim nutzer As String = Environment.GetEnvironmentVariable("USERPROFILE")
             ' Add a trailing backslash so the path joins directly with the file name when saving.
             If Not nutzer.EndsWith("\") Then
                 nutzer = BSlash(nutzer)

@@ -172,8 +172,6 @@ Partial Public Class Beschneiden
     Private Sub Schnittbild()
         BCut = BOriZuschneiden()
         PB2Schrumpfen()
-        Dim faktor As Single
-        If BCut IsNot Nothing Then faktor = PB2.ClientSize.Width / BCut.Width
         PB2.Image = BCut
     End Sub
 
@@ -337,9 +335,7 @@ Partial Public Class Beschneiden
         rh = R.Top - R.Bottom
 
         Dim k As Double
-        Dim RTemp As New Rectangle
-
-        RTemp = R
+        Dim RTemp As Rectangle = R
 
         Select Case PVar
             Case "OL"
@@ -521,8 +517,7 @@ Partial Public Class Beschneiden
         ' faktor is pixels per centimetre. At 300 DPI it is about 118.1, so 1594 pixels give
         ' "13.5", written with the decimal separator of the current culture.
         faktor = DPI.Value / 2.54
-        Dim StrFormat As String = "0.0"
-        PixToCm = Format(pix / faktor, StrFormat)
+        PixToCm = Format(pix / faktor, "0.0")
     End Function
 
     Private Sub DPI_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DPI.ValueChanged

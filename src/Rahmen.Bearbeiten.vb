@@ -34,10 +34,10 @@ Partial Public Class Rahmen
         ' Brush positions are taken in the zoomed view; subtracting the radius and the margin
         ' gives the brush's top-left corner, and SkalZtoO scales it to pixels of the original
         ' bitmap.
-        XQO = CInt(CSng(SkalZtoO * (QP.X - RadZ - RandXZ)))
-        YQO = CInt(CSng(SkalZtoO * (QP.Y - RadZ - RandYZ)))
-        XZO = CInt(CSng(SkalZtoO * (ZP.X - RadZ - RandXZ)))
-        YZO = CInt(CSng(SkalZtoO * (ZP.Y - RadZ - RandYZ)))
+        XQO = CInt(SkalZtoO * (QP.X - RadZ - RandXZ))
+        YQO = CInt(SkalZtoO * (QP.Y - RadZ - RandYZ))
+        XZO = CInt(SkalZtoO * (ZP.X - RadZ - RandXZ))
+        YZO = CInt(SkalZtoO * (ZP.Y - RadZ - RandYZ))
 
         If Kreis Then
             For b As Integer = 0 To DiamO - 1
@@ -109,7 +109,7 @@ Partial Public Class Rahmen
     Private Function Dist(ByVal x As Integer, ByVal y As Integer) As Integer
         Dim xx As Integer = x - RadO
         Dim yy As Integer = y - RadO
-        Dist = CInt(Math.Abs(Math.Sqrt(xx * xx + yy * yy)))
+        Dist = CInt(Math.Sqrt(xx * xx + yy * yy))
     End Function
 
 #End Region
@@ -231,11 +231,9 @@ Partial Public Class Rahmen
             End If
 
             If Richtung = "H" Then
-                Dim P As Point = New Point(PConti.X, PStart.Y)
-                Cursor.Position = P
+                Cursor.Position = New Point(PConti.X, PStart.Y)
             Else
-                Dim P As Point = New Point(PStart.X, PConti.Y)
-                Cursor.Position = P
+                Cursor.Position = New Point(PStart.X, PConti.Y)
             End If
 
         End If
@@ -326,10 +324,9 @@ Partial Public Class Rahmen
     Private Sub GetClipboardImage()
         If My.Computer.Clipboard.ContainsImage() Then
             WMP.Ctlcontrols.stop()
-            Dim i As Image = My.Computer.Clipboard.GetImage()
             ' The clipboard image becomes the working bitmap. Only the picture panel stays
             ' visible, and the other viewers are hidden.
-            BOri = CType(i, Bitmap)
+            BOri = CType(My.Computer.Clipboard.GetImage(), Bitmap)
             BOriToPBX()
             If deutsch = True Then
                 Kom = "Bild aus Windows-Zwischenablage eingelesen"
@@ -696,8 +693,6 @@ Partial Public Class Rahmen
         If DateiName = "" Or DateiName Is Nothing Then
             Exit Sub
         End If
-
-        Dim DFP As New DirectoryInfo(DateiPfad)
 
         Dim Dateien() As String = Directory.GetFiles(DateiPfad, "*.*", System.IO.SearchOption.TopDirectoryOnly)
         ' Files are sorted by name so the slide order stays the same between refreshes.

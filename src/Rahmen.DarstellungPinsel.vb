@@ -163,21 +163,15 @@ Partial Public Class Rahmen
         G.FillRectangle(New SolidBrush(Color.FromArgb(255, 240, 240, 240)), New Rectangle(0, 0, _W, _H))
         Dim F As Font
         Dim DStrF As StringFormat
-        Dim DStrS As SizeF
         Dim DStrX As Single
         Dim DStrY As Single
         Dim DStrB As Brush
 
-        If deutsch Then
-            Kom = DateiFName
-        Else
-            Kom = DateiFName
-        End If
+        Kom = DateiFName
         F = New Font("Microsoft Sans Serif", 48)
         DStrF = New StringFormat()
         DStrF.LineAlignment = StringAlignment.Center
         DStrF.Alignment = StringAlignment.Center
-        DStrS = G.MeasureString(Kom, F, New Size(_W, _H), DStrF)
         DStrX = 0.5 * _W
         ' With centred alignment this point is the text centre: the name sits at 46% of the height
         ' (about 497 px), the message at 54% (about 583 px).
@@ -211,7 +205,6 @@ Partial Public Class Rahmen
         DStrF = New StringFormat()
         DStrF.LineAlignment = StringAlignment.Center
         DStrF.Alignment = StringAlignment.Center
-        DStrS = G.MeasureString(Kom, F, New Size(_W, _H), DStrF)
         DStrX = 0.5 * _W
         DStrY = 0.54 * _H
         DStrB = New SolidBrush(C)

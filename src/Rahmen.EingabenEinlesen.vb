@@ -140,7 +140,7 @@ Partial Public Class Rahmen
                 Sprache = "0"
             End If
             ' deutsch is derived from Sprache, so the two always agree after the toggle.
-            deutsch = IIf(Sprache = "0", True, False)
+            deutsch = (Sprache = "0")
             SpracheAnpassen()
             If deutsch Then
                 Kom = "Die Sprache wurde auf Deutsch umgeschaltet"
@@ -246,7 +246,7 @@ Partial Public Class Rahmen
             Else
                 Sprache = "0"
             End If
-            deutsch = IIf(Sprache = "0", True, False)
+            deutsch = (Sprache = "0")
             SpracheAnpassen()
             If deutsch Then
                 Kom = "Die Sprache wurde auf Deutsch umgeschaltet"
@@ -500,7 +500,7 @@ Partial Public Class Rahmen
             PassMenuPanels()
             ' Only loads that keep BildOk True, as set above, are logged and end the start phase.
             If BildOk Then
-                If deutsch Then Kom = DateiFName Else Kom = DateiFName
+                Kom = DateiFName
                 WriteProt(Kom, 0, "B")
                 startphase = False
             End If

@@ -24,7 +24,7 @@ Partial Public Class Rahmen
             subkey = rkey.OpenSubKey("Software\FastImageViewer", True)      ' Read permissible register values
             Sprache = CStr(subkey.GetValue("Sprache", "0"))
             ' "0" selects German; any other stored value gives English.
-            deutsch = CBool(IIf(Sprache = "0", True, False))
+            deutsch = (Sprache = "0")
 
             If deutsch Then
                 Kom = "Logprotokoll "
@@ -65,7 +65,7 @@ Partial Public Class Rahmen
             Dim blau As Int16 = CShort(Token(RahmenColor, 3, ","))
             BackColor = Color.FromArgb(rot, grün, blau)
 
-            Dim UP As String = Environment.GetEnvironmentVariable("USERPROFILE").ToString
+            Dim UP As String = Environment.GetEnvironmentVariable("USERPROFILE")
             If Not UP.EndsWith("\") Then UP = BSlash(UP)
             ClipOutDir = CStr(subkey.GetValue("ClipOutDir", UP))
             If ClipOutDir = "" Then ClipOutDir = UP
@@ -135,8 +135,8 @@ Partial Public Class Rahmen
             Intervall.BackColor = M_Slideshow.BackColor
 
             AusgabeOption = 3           ' Standard format for cliboard-out
-            Anzeige.Left = CInt(0)
-            Anzeige.Top = CInt(0)
+            Anzeige.Left = 0
+            Anzeige.Top = 0
 
             If ProgPar.Length > 1 Then  ' Start mit direktem Laden eines Diaschau-Bildes oder einer anderen Datei
                 Verknüpfung()
@@ -311,7 +311,7 @@ Partial Public Class Rahmen
             M_DEL.Left = ClientSize.Width - M_DEL.Width
         End If
 
-        Schriften.Top = M_RTF.Top - CInt(Schriften.Height)
+        Schriften.Top = M_RTF.Top - Schriften.Height
         Schriften.Left = M_RTF.Left
         Schriften.Width = 169
         Schriften.Height = 210

@@ -530,10 +530,10 @@ Partial Public Class Rahmen
 
     ''' <summary>LockBits twin of Kopierpinsel_N: copies the brush area from BOri at QP into BNeu at ZP.</summary>
     Private Sub Kopierpinsel_L(ByVal G As Graphics)
-        XQO = CInt(CSng(SkalZtoO * (QP.X - RadZ - RandXZ)))
-        YQO = CInt(CSng(SkalZtoO * (QP.Y - RadZ - RandYZ)))
-        XZO = CInt(CSng(SkalZtoO * (ZP.X - RadZ - RandXZ)))
-        YZO = CInt(CSng(SkalZtoO * (ZP.Y - RadZ - RandYZ)))
+        XQO = CInt(SkalZtoO * (QP.X - RadZ - RandXZ))
+        YQO = CInt(SkalZtoO * (QP.Y - RadZ - RandYZ))
+        XZO = CInt(SkalZtoO * (ZP.X - RadZ - RandXZ))
+        YZO = CInt(SkalZtoO * (ZP.Y - RadZ - RandYZ))
         DataO = BOri.LockBits(RO, ImageLockMode.ReadOnly, PixelFormat.Format32bppArgb)
         DataN = BNeu.LockBits(RO, ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
         BytesO = DataO.Stride * RO.Height

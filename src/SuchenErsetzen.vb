@@ -81,7 +81,7 @@ Public Class SuchenErsetzen
 
 
     Private Sub B_Suchen_Click(sender As Object, e As EventArgs) Handles B_Suchen.Click
-        Dim posi, ZeileNr As Integer
+        Dim posi As Integer
         Try
             gefunden = False ' Suchtext noch nicht gefunden
             LängeS = Suchtext.Text.Length ' Suchtext vorhanden ?
@@ -160,7 +160,6 @@ Public Class SuchenErsetzen
                         .SelectionLength = LängeS
                         .SelectionColor = FHColor
                         .SelectionBackColor = BHColor
-                        ZeileNr = .GetLineFromCharIndex(Position)
                         .ScrollToCaret()
                     End With
                 Else

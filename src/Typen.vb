@@ -53,8 +53,7 @@ Public Class Typen
     Private Sub GridToArrays()
 
         Dim i As Integer
-        Dim sp1, aktiv, verbunden As String
-        sp1 = ""
+        Dim aktiv, verbunden As String
 
 
         ' ReDim without Preserve drops the old contents; with no rows every array becomes empty.
