@@ -513,7 +513,7 @@ Partial Public Class Rahmen
 
     End Function
 
-    Private Sub P_Verbessern_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Verbessern.Click
+    Private Sub Verbessern_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Verbessern.Click
         Ori.Image = My.Resources.OriDis
         Ori.Enabled = False
         Neu.Image = My.Resources.NeuDis
